@@ -13,6 +13,13 @@ Public Class SettingsTabTests
         OnSettingsTab.TabControl1.SelectedTab = OnSettingsTab.TabPage2
     End Function
 
+    ''' <summary>
+    ''' The six User Setting boxes, in the order the balance's settings are written.
+    ''' </summary>
+    Private Shared Function UserBoxes(ByVal form As WindowsApplication1.Form1) As ComboBox()
+        Return {form.ComboBox3, form.ComboBox4, form.ComboBox5, form.ComboBox6, form.ComboBox7, form.ComboBox8}
+    End Function
+
     <Fact>
     Public Sub BaudRateStoringSetsTheBalanceAndTheMenu()
         Run(Sub()
@@ -70,7 +77,7 @@ Public Class SettingsTabTests
                     form.ComboBox2.SelectedIndex = 1
                     form.Button12.PerformClick()
                     form.RadioButton2.Checked = True
-                    Dim boxes = {form.ComboBox3, form.ComboBox4, form.ComboBox5, form.ComboBox6, form.ComboBox7, form.ComboBox8}
+                    Dim boxes = UserBoxes(form)
                     For i As Integer = 0 To 5
                         boxes(i).SelectedIndex = i + 2
                     Next
@@ -95,7 +102,7 @@ Public Class SettingsTabTests
                     form.RadioButton2.Checked = True
                     form.Button12.PerformClick()
                     Assert.Equal("", line.Heard())
-                    For Each box In {form.ComboBox3, form.ComboBox4, form.ComboBox5, form.ComboBox6, form.ComboBox7, form.ComboBox8}
+                    For Each box In UserBoxes(form)
                         box.SelectedIndex = 0
                     Next
                     form.Button12.PerformClick()
@@ -109,7 +116,7 @@ Public Class SettingsTabTests
     Public Sub FilterSettingEnablesTheUserSettingsOnlyForUserSetting()
         Run(Sub()
                 Dim form = Program()
-                Dim enabled = Function() {form.ComboBox3, form.ComboBox4, form.ComboBox5, form.ComboBox6, form.ComboBox7, form.ComboBox8}.Select(Function(box) box.Enabled).Distinct()
+                Dim enabled = Function() UserBoxes(form).Select(Function(box) box.Enabled).Distinct()
                 Assert.Equal({False}, enabled())
                 form.RadioButton2.Checked = True
                 Assert.Equal({True}, enabled())
