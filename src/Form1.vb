@@ -1284,6 +1284,7 @@ ErrorHandler:
             Call SendCom("FL:01")
         End If
 
+        Flag_OK = False
         Get_CMD = False
         Call Delay(0.05)
 

@@ -108,6 +108,11 @@ Public Class SettingsTabTests
                     form.Button12.PerformClick()
                     Assert.Equal({"設定値を入力してください！", "設定値を入力してください！", "Change Error !   "}, dialogs.Shown)
                     Assert.Equal("TRC01" & vbCrLf & "?TRC" & vbCrLf, line.Heard())
+                    line.Answer = Function(command) If(command = "?TRC", "TR,01", "FL,01")
+                    form.RadioButton1.Checked = True
+                    form.Button12.PerformClick()
+                    Assert.Equal({"設定値を入力してください！", "設定値を入力してください！", "Change Error !   ", "Change Error !   "}, dialogs.Shown)
+                    Assert.EndsWith("FL:00" & vbCrLf & "?FL" & vbCrLf, line.Heard())
                 End Using
             End Sub)
     End Sub
