@@ -9,6 +9,7 @@ Public Class Form1
     Dim PauseTime As Single
     Dim FlagSend As Boolean
     Dim RecvBuf As String
+    Dim RecvLock As New Object
     Dim ErrorDispFlag As Boolean
     Dim ErrorDispTime As Double
     Dim FlagChange As Boolean
@@ -591,7 +592,9 @@ Public Class Form1
                 Dim strRec As String
                 strRec = SerialPort1.ReadExisting()
                 Recv_Flag = True   'taimer との排他制御用
-                RecvBuf = RecvBuf & strRec
+                SyncLock RecvLock
+                    RecvBuf = RecvBuf & strRec
+                End SyncLock
                 Recv_Flag = False
             End If
         End If
@@ -649,6 +652,7 @@ Public Class Form1
             Catch
                 message = MsgBox("Can not Open !" & vbCr & "Please Check Setting of Com Port !", DirectCast((vbCritical), MsgBoxStyle))
                 Button7.Text = "Start"
+                Menu_232C.Enabled = True 'checked = Trueである内容を利用するようにしないと、メニュー隠し操作で、制御出来なくなる
             End Try
         End If
 
@@ -699,9 +703,12 @@ Public Class Form1
         If Recv_Flag = True Or RecvBuf = "" Then Exit Sub
 
         ' NextDat holds the unterminated tail of the previous chunk, so a reply split across two
-        ' reads is joined before splitting on CR.
-        RecvBk = NextDat & RecvBuf
-        RecvBuf = ""
+        ' reads is joined before splitting on CR. The lock keeps an append from falling between
+        ' the copy and the clear.
+        SyncLock RecvLock
+            RecvBk = NextDat & RecvBuf
+            RecvBuf = ""
+        End SyncLock
 
         Do
 
@@ -883,8 +890,8 @@ Public Class Form1
     'テキストファイル書き込み
     Private Sub SaveText()
 
-        ' Any failure in the dialog or save ends here quietly; FlagChange stays True, so closing
-        ' asks again.
+        ' A failed save is reported; after it, or a cancelled dialog, FlagChange stays True, so
+        ' closing asks again.
         On Error GoTo ErrorHandler
         If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             RichTextBox1.SaveFile(SaveFileDialog1.FileName, RichTextBoxStreamType.PlainText)
@@ -892,6 +899,7 @@ Public Class Form1
         End If
 
 ErrorHandler:
+        If Err.Number <> 0 Then MsgBox("Can not Save !" & vbCr & Err.Description, vbCritical)
 
     End Sub
 
@@ -930,6 +938,8 @@ ErrorHandler:
                     Exit Sub
                 Case vbYes '[はい]ボタンがクリックされた時
                     Call SaveText()
+                    ' A cancelled or failed save keeps the form, and its data, open.
+                    e.Cancel = FlagChange
             End Select
         End If
 

@@ -90,7 +90,8 @@ End Module
 
 ''' <summary>
 ''' While alive, answers each message box that the program shows with the next of the given
-''' buttons (OK once they run out), keeping its text, and types SaveAs into the save dialog.
+''' buttons (OK once they run out), keeping its text, and types SaveAs into the save dialog, or
+''' cancels it while SaveAs is Nothing.
 ''' </summary>
 Friend Class Dialogs
     Implements IDisposable
@@ -107,6 +108,8 @@ Friend Class Dialogs
     End Sub
 
     Private Sub Answer() Handles Ticker.Tick
+        ' A save dialog is shown again by the same form, so a hidden one is answered anew.
+        Handled.RemoveWhere(Function(f) Not f.Visible)
         For Each box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible AndAlso Not Handled.Contains(f)).ToArray()
             If box.GetType().Name = "MessageBoxForm" Then
                 Handled.Add(box)
@@ -116,7 +119,7 @@ Friend Class Dialogs
                 Handled.Add(box)
                 Dim dialog As Object = Field(box, "owner")
                 Field(dialog, "fileNameComboBox").Text = SaveAs
-                Field(dialog, "openSaveButton").PerformClick()
+                Field(dialog, If(SaveAs Is Nothing, "cancelButton", "openSaveButton")).PerformClick()
             End If
         Next
     End Sub

@@ -72,6 +72,10 @@ Public Class MainTabTests
                     Assert.False(form.SerialPort1.IsOpen)
                     Assert.True(form.Menu_232C.Enabled)
                     Assert.Equal("Start", form.Button7.Text)
+                    IO.File.Delete(Line.ProgramEnd)
+                    form.Button7.PerformClick()
+                    Assert.Equal(2, dialogs.Shown.Count)
+                    Assert.True(form.Menu_232C.Enabled)
                 End Using
             End Sub)
     End Sub
@@ -143,7 +147,7 @@ Public Class MainTabTests
         Run(Sub()
                 Dim file As String = IO.Path.GetTempFileName()
                 IO.File.Delete(file)
-                Using line As New Line(), dialogs As New Dialogs(DialogResult.No, DialogResult.Yes, DialogResult.Cancel, DialogResult.No) With {.SaveAs = file}
+                Using line As New Line(), dialogs As New Dialogs(DialogResult.No, DialogResult.Yes, DialogResult.Cancel, DialogResult.Yes, DialogResult.No) With {.SaveAs = file}
                     Dim form = Started(line)
                     form.CheckBox1.Checked = True
                     line.Send("ST,+00012.34 g")
@@ -160,9 +164,12 @@ Public Class MainTabTests
                     WaitFor(Function() form.RichTextBox1.Text <> "")
                     form.Close()
                     Assert.False(form.IsDisposed)
+                    dialogs.SaveAs = Nothing
+                    form.Close()
+                    Assert.False(form.IsDisposed)
                     form.Close()
                     Assert.True(form.IsDisposed)
-                    Assert.Equal({"Will you clear this data?", "Will you clear this data?", "Will you save this data?", "Will you save this data?"}, dialogs.Shown)
+                    Assert.Equal({"Will you clear this data?", "Will you clear this data?", "Will you save this data?", "Will you save this data?", "Will you save this data?"}, dialogs.Shown)
                 End Using
                 IO.File.Delete(file)
             End Sub)
