@@ -584,8 +584,6 @@ Public Class Form1
     '非同期受信イベント
     Private Sub DataReceived(ByVal sender As Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles SerialPort1.DataReceived
 
-        Dim cnt As Boolean = False
-
         'バッファーに入っているバイト数の確認
         If (e.EventType = System.IO.Ports.SerialData.Chars) Then
             If (SerialPort1.BytesToRead > 0) Then
@@ -603,8 +601,6 @@ Public Class Form1
 
     'エラー
     Private Sub ErrorReceived(ByVal sender As Object, ByVal e As System.IO.Ports.SerialErrorReceivedEventArgs) Handles SerialPort1.ErrorReceived
-
-        Dim messsage As String
 
         ' Each error stamps the time; Timer1 resets the count once a second passes with no new
         ' error.
@@ -634,8 +630,6 @@ Public Class Form1
 
     Private Sub RsOpen()
 
-        Dim message As Short
-
         Recv_Flag = False
         FlagSend = False
 
@@ -650,7 +644,7 @@ Public Class Form1
                 Timer1.Enabled = True
                 Exit Sub
             Catch
-                message = MsgBox("Can not Open !" & vbCr & "Please Check Setting of Com Port !", DirectCast((vbCritical), MsgBoxStyle))
+                MsgBox("Can not Open !" & vbCr & "Please Check Setting of Com Port !", DirectCast((vbCritical), MsgBoxStyle))
                 Button7.Text = "Start"
                 Menu_232C.Enabled = True 'checked = Trueである内容を利用するようにしないと、メニュー隠し操作で、制御出来なくなる
             End Try
@@ -740,7 +734,6 @@ Public Class Form1
     ''' </summary>
     Private Function ChangeText(ByRef text_Renamed As String) As String
         Dim Retchr As String
-        Dim ch As String
 
         Retchr = ""
         Do While Len(text_Renamed) <> 0
@@ -760,10 +753,8 @@ Public Class Form1
 
     Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
 
-        Dim message As Short
-
         If Combo2.Text = "" Then
-            message = MsgBox("Can not Open !" & vbCr & "Please Check Setting of Com Port !", DirectCast((vbCritical), MsgBoxStyle))
+            MsgBox("Can not Open !" & vbCr & "Please Check Setting of Com Port !", DirectCast((vbCritical), MsgBoxStyle))
             Exit Sub
         End If
 
@@ -948,7 +939,6 @@ ErrorHandler:
     '初期化ボタン
     Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
 
-        Dim message As Integer
         Dim Baud As Integer
         Dim BPSt As String
         Dim EndTime As Double
@@ -984,7 +974,7 @@ ErrorHandler:
             ' without this the loop always times out.
             Application.DoEvents()
             If EndTime < Today.ToOADate * 86400 + DateAndTime.Timer Then
-                message = MsgBox("Time out Error !   ", vbCritical)
+                MsgBox("Time out Error !   ", vbCritical)
                 Call RsClose()
                 FlagRST = False
                 Button11.Enabled = True
@@ -1005,7 +995,7 @@ ErrorHandler:
         Do Until Get_AK = True
             Application.DoEvents()
             If EndTime < Today.ToOADate * 86400 + DateAndTime.Timer Then
-                message = MsgBox("Time out Error !   ", vbCritical)
+                MsgBox("Time out Error !   ", vbCritical)
                 Call SendCom("RST")
                 Call RsClose()
                 FlagRST = False
@@ -1023,7 +1013,7 @@ ErrorHandler:
         Do Until Get_EEP = True
             Application.DoEvents()
             If EndTime < Today.ToOADate * 86400 + DateAndTime.Timer Then
-                message = MsgBox("Time out Error !   ", vbCritical)
+                MsgBox("Time out Error !   ", vbCritical)
                 Call RsClose()
                 FlagRST = False
                 Button11.Enabled = True
@@ -1038,7 +1028,7 @@ ErrorHandler:
             Call SetBPS(Baud - 1)
             Call SaveMySettings()
         Else
-            message = MsgBox("Change Error !   ", vbCritical)
+            MsgBox("Change Error !   ", vbCritical)
         End If
 
         Call SendCom("RST")
@@ -1068,7 +1058,6 @@ ErrorHandler:
 
         Dim Str(8) As String
         Dim i As Integer
-        Dim message As Integer
         Dim EndTime As Double
 
         Str(0) = "?TRC"
@@ -1106,7 +1095,7 @@ ErrorHandler:
             Do Until Get_CMD = True
                 Application.DoEvents()
                 If EndTime < Today.ToOADate * 86400 + DateAndTime.Timer Then
-                    message = MsgBox("Time out Error !   ", vbCritical)
+                    MsgBox("Time out Error !   ", vbCritical)
                     Call RsClose()
                     FlagRST = False
                     Exit Sub
@@ -1138,9 +1127,7 @@ ErrorHandler:
     '書き込みボタン
     Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
 
-        Dim message As Integer
         Dim Str(8) As String
-        Dim DelTime As Double
         Dim EndTime As Double
         Dim i As Integer
 
@@ -1175,7 +1162,7 @@ ErrorHandler:
 
             For i = 1 To 6
                 If ComboSet(i).SelectedIndex = -1 Then
-                    message = MsgBox("設定値を入力してください！", vbCritical)
+                    MsgBox("設定値を入力してください！", vbCritical)
                     Call RsClose()
                     FlagRST = False
                     Exit Sub
@@ -1208,7 +1195,7 @@ ErrorHandler:
                 Do Until Get_CMD = True
                     Application.DoEvents()
                     If EndTime < Today.ToOADate * 86400 + DateAndTime.Timer Then
-                        message = MsgBox("Time out Error !   ", vbCritical)
+                        MsgBox("Time out Error !   ", vbCritical)
                         Call RsClose()
                         FlagRST = False
                         Exit Sub
@@ -1216,7 +1203,7 @@ ErrorHandler:
                 Loop
 
                 If Flag_OK = False Then
-                    message = MsgBox("Change Error !   ", vbCritical)
+                    MsgBox("Change Error !   ", vbCritical)
                     Call RsClose()
                     FlagRST = False
                     Exit Sub
@@ -1238,13 +1225,12 @@ ErrorHandler:
     ''' </summary>
     Private Function Both_Set()
 
-        Dim message As Integer
         Dim EndTime As Double
 
         Both_Set = False
 
         If ComboBox2.SelectedIndex = -1 Then
-            message = MsgBox("設定値を入力してください！", vbCritical)
+            MsgBox("設定値を入力してください！", vbCritical)
             FlagRST = False
             Call RsClose()
             Both_Set = True
@@ -1268,7 +1254,7 @@ ErrorHandler:
         Do Until Get_CMD = True
             Application.DoEvents()
             If EndTime < Today.ToOADate * 86400 + DateAndTime.Timer Then
-                message = MsgBox("Time out Error !   ", vbCritical)
+                MsgBox("Time out Error !   ", vbCritical)
                 Call RsClose()
                 FlagRST = False
                 Both_Set = True
@@ -1277,7 +1263,7 @@ ErrorHandler:
         Loop
 
         If Flag_OK = False Then
-            message = MsgBox("Change Error !   ", vbCritical)
+            MsgBox("Change Error !   ", vbCritical)
             Call RsClose()
             FlagRST = False
             Both_Set = True
@@ -1306,7 +1292,7 @@ ErrorHandler:
         Do Until Get_CMD = True
             Application.DoEvents()
             If EndTime < Today.ToOADate * 86400 + DateAndTime.Timer Then
-                message = MsgBox("Time out Error !   ", vbCritical)
+                MsgBox("Time out Error !   ", vbCritical)
                 Call RsClose()
                 FlagRST = False
                 Both_Set = True
@@ -1315,7 +1301,7 @@ ErrorHandler:
         Loop
 
         If Flag_OK = False Then
-            message = MsgBox("Change Error !   ", vbCritical)
+            MsgBox("Change Error !   ", vbCritical)
             Call RsClose()
             FlagRST = False
             Both_Set = True
