@@ -324,7 +324,7 @@ Public Class Form1
 
         ' Lines are split on CR only, so with a CR/LF terminator each following line starts with
         ' the LF; drop it before matching headers.
-        If Strings.Left(RecvDat, 1) = Chr(10) Then RecvDat = Strings.Right(RecvDat, Len(RecvDat) - 1)
+        If Strings.Left(RecvDat, 1) = vbLf Then RecvDat = Strings.Right(RecvDat, Len(RecvDat) - 1)
 
         ' While FlagRST is set, replies feed the handshake flags polled by the settings routines,
         ' and the weight display is not updated.
@@ -644,7 +644,7 @@ Public Class Form1
                 Timer1.Enabled = True
                 Exit Sub
             Catch
-                MsgBox("Can not Open !" & vbCr & "Please Check Setting of Com Port !", DirectCast((vbCritical), MsgBoxStyle))
+                MsgBox("Can not Open !" & vbCr & "Please Check Setting of Com Port !", vbCritical)
                 Button7.Text = "Start"
                 Menu_232C.Enabled = True 'checked = Trueである内容を利用するようにしないと、メニュー隠し操作で、制御出来なくなる
             End Try
@@ -754,7 +754,7 @@ Public Class Form1
     Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
 
         If Combo2.Text = "" Then
-            MsgBox("Can not Open !" & vbCr & "Please Check Setting of Com Port !", DirectCast((vbCritical), MsgBoxStyle))
+            MsgBox("Can not Open !" & vbCr & "Please Check Setting of Com Port !", vbCritical)
             Exit Sub
         End If
 
