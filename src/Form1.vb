@@ -149,15 +149,15 @@ Public Class Form1
 
         Dim Itm As ToolStripMenuItem
         Dim Nam As String
-        Dim Val As String
+        Dim Prefix As String
         Dim Num As Integer
 
         Itm = CType(sender, ToolStripMenuItem)
         Nam = Itm.Name
-        Val = "Bps"
+        Prefix = "Bps"
         ' The index is the digits after the prefix in the item's Name, e.g. "Bps5" gives 5.
         ' Renaming an item breaks this.
-        Num = Nam.Substring(Val.Length, Nam.Length - Val.Length)
+        Num = Nam.Substring(Prefix.Length, Nam.Length - Prefix.Length)
         My.Settings.BaudRate = Num
         Call SetBPS(Num)
 
@@ -167,13 +167,13 @@ Public Class Form1
 
         Dim Itm As ToolStripMenuItem
         Dim Nam As String
-        Dim Val As String
+        Dim Prefix As String
         Dim Num As Integer
 
         Itm = CType(sender, ToolStripMenuItem)
         Nam = Itm.Name
-        Val = "Parity"
-        Num = Nam.Substring(Val.Length, Nam.Length - Val.Length)
+        Prefix = "Parity"
+        Num = Nam.Substring(Prefix.Length, Nam.Length - Prefix.Length)
         My.Settings.Parity = Num
         Call SetParity(Num)
 
@@ -183,13 +183,13 @@ Public Class Form1
 
         Dim Itm As ToolStripMenuItem
         Dim Nam As String
-        Dim Val As String
+        Dim Prefix As String
         Dim Num As Integer
 
         Itm = CType(sender, ToolStripMenuItem)
         Nam = Itm.Name
-        Val = "Length"
-        Num = Nam.Substring(Val.Length, Nam.Length - Val.Length)
+        Prefix = "Length"
+        Num = Nam.Substring(Prefix.Length, Nam.Length - Prefix.Length)
         My.Settings.Length = Num
         Call SetLength(Num)
 
@@ -199,13 +199,13 @@ Public Class Form1
 
         Dim Itm As ToolStripMenuItem
         Dim Nam As String
-        Dim Val As String
+        Dim Prefix As String
         Dim Num As Integer
 
         Itm = CType(sender, ToolStripMenuItem)
         Nam = Itm.Name
-        Val = "Stopbit"
-        Num = Nam.Substring(Val.Length, Nam.Length - Val.Length)
+        Prefix = "Stopbit"
+        Num = Nam.Substring(Prefix.Length, Nam.Length - Prefix.Length)
         My.Settings.Stopbit = Num
         Call SetStopbit(Num)
 
@@ -215,13 +215,13 @@ Public Class Form1
 
         Dim Itm As ToolStripMenuItem
         Dim Nam As String
-        Dim Val As String
+        Dim Prefix As String
         Dim Num As Integer
 
         Itm = CType(sender, ToolStripMenuItem)
         Nam = Itm.Name
-        Val = "Termi"
-        Num = Nam.Substring(Val.Length, Nam.Length - Val.Length)
+        Prefix = "Termi"
+        Num = Nam.Substring(Prefix.Length, Nam.Length - Prefix.Length)
         My.Settings.Terminator = Num
         Call SetTermi(Num)
 
