@@ -936,7 +936,7 @@ ErrorHandler:
 
     End Sub
 
-    '初期化ボタン
+    'ボーレート書き込みボタン
     Private Sub Button11_Click(sender As Object, e As EventArgs) Handles Button11.Click
 
         Dim Baud As Integer
