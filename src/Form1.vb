@@ -732,19 +732,19 @@ Public Class Form1
     ''' <summary>
     ''' ByRef: the argument is consumed, so the caller's string is empty afterwards.
     ''' </summary>
-    Private Function ChangeText(ByRef text_Renamed As String) As String
+    Private Function ChangeText(ByRef Str As String) As String
         Dim Retchr As String
 
         Retchr = ""
-        Do While Len(text_Renamed) <> 0
-            Select Case Strings.Left(text_Renamed, 1)
+        Do While Len(Str) <> 0
+            Select Case Strings.Left(Str, 1)
                 Case "+", "%", "(", ")" 'SendKeysで使用できない文字を返還
-                    Retchr = Retchr & "{" & Strings.Left(text_Renamed, 1) & "}"
+                    Retchr = Retchr & "{" & Strings.Left(Str, 1) & "}"
                 Case Else
-                    Retchr = Retchr & Strings.Left(text_Renamed, 1)
+                    Retchr = Retchr & Strings.Left(Str, 1)
             End Select
 
-            text_Renamed = Strings.Right(text_Renamed, Len(text_Renamed) - 1)
+            Str = Strings.Right(Str, Len(Str) - 1)
         Loop
 
         Return Retchr
