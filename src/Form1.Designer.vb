@@ -84,7 +84,7 @@ Partial Class Form1
         Me.Bps5 = New System.Windows.Forms.ToolStripMenuItem()
         Me.Bps6 = New System.Windows.Forms.ToolStripMenuItem()
         Me.Bps7 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.PaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ParityToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.Parity2 = New System.Windows.Forms.ToolStripMenuItem()
         Me.Parity1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.Parity0 = New System.Windows.Forms.ToolStripMenuItem()
@@ -830,7 +830,7 @@ Partial Class Form1
         '
         'Menu_232C
         '
-        Me.Menu_232C.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BaudRateToolStripMenuItem, Me.PaToolStripMenuItem, Me.LengthToolStripMenuItem, Me.StopBitToolStripMenuItem, Me.TerminateToolStripMenuItem})
+        Me.Menu_232C.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BaudRateToolStripMenuItem, Me.ParityToolStripMenuItem, Me.LengthToolStripMenuItem, Me.StopBitToolStripMenuItem, Me.TerminateToolStripMenuItem})
         Me.Menu_232C.Name = "Menu_232C"
         Me.Menu_232C.Size = New System.Drawing.Size(75, 20)
         Me.Menu_232C.Text = "RS-2322C"
@@ -890,12 +890,12 @@ Partial Class Form1
         Me.Bps7.Size = New System.Drawing.Size(109, 22)
         Me.Bps7.Text = "38400"
         '
-        'PaToolStripMenuItem
+        'ParityToolStripMenuItem
         '
-        Me.PaToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Parity2, Me.Parity1, Me.Parity0})
-        Me.PaToolStripMenuItem.Name = "PaToolStripMenuItem"
-        Me.PaToolStripMenuItem.Size = New System.Drawing.Size(137, 22)
-        Me.PaToolStripMenuItem.Text = "Parity"
+        Me.ParityToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Parity2, Me.Parity1, Me.Parity0})
+        Me.ParityToolStripMenuItem.Name = "ParityToolStripMenuItem"
+        Me.ParityToolStripMenuItem.Size = New System.Drawing.Size(137, 22)
+        Me.ParityToolStripMenuItem.Text = "Parity"
         '
         'Parity2
         '
@@ -1046,7 +1046,7 @@ Partial Class Form1
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
     Friend WithEvents Menu_232C As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents BaudRateToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents PaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ParityToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents LengthToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents StopBitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TerminateToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
