@@ -499,11 +499,11 @@ Public Class Form1
 
     Private Sub COM_CH()
 
-        Dim Convand As Integer
+        Dim ValueLength As Integer
         Dim Ch As String
 
-        Convand = Len(RecvDat) - 4
-        Ch = "  " & Mid(RecvDat, 5, Convand)
+        ValueLength = Len(RecvDat) - 4
+        Ch = "  " & Mid(RecvDat, 5, ValueLength)
         Label4.Text = Ch
 
     End Sub
