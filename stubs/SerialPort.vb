@@ -1,8 +1,10 @@
 ' Stand-in for the framework's serial port, compiled into the program off Windows, where Mono's
 ' SerialPort raises neither DataReceived nor ErrorReceived and cannot open a pseudo-terminal.
 ' It opens PortName as a device file and reads it on a thread of its own, raising DataReceived as
-' bytes arrive. Line settings are kept but not applied; only DataBits is used: with 7 data bits a
-' byte with its top bit set is no character of the line, so it is dropped and raises ErrorReceived.
+' bytes arrive. Open makes the device raw, with no echo and reads that end after a tenth of a
+' second of silence. The other line settings are kept but not applied; only DataBits is used: with
+' 7 data bits a byte with its top bit set is no character of the line, so it is dropped and raises
+' ErrorReceived.
 
 Namespace Global.System.IO.Ports
 
@@ -65,6 +67,10 @@ Namespace Global.System.IO.Ports
 
         Public Sub Open()
             If IsOpen Then Throw New InvalidOperationException("The port is already open.")
+            Using stty As Process = Process.Start(New ProcessStartInfo("stty", "-F """ & PortName & """ raw -echo min 0 time 1") With {.UseShellExecute = False})
+                stty.WaitForExit()
+                If stty.ExitCode <> 0 Then Throw New IOException("The line settings of " & PortName & " could not be set.")
+            End Using
             input = New FileStream(PortName, FileMode.Open, FileAccess.Read, FileShare.ReadWrite, 1)
             Try
                 output = New FileStream(PortName, FileMode.Open, FileAccess.Write, FileShare.ReadWrite, 1)
@@ -79,8 +85,8 @@ Namespace Global.System.IO.Ports
         End Sub
 
         ''' <summary>
-        ''' Waits for the reader to stop, so that no byte sent after Close is taken by it. The
-        ''' device is opened with reads that end after a short silence, which lets the reader see this.
+        ''' Waits for the reader to stop, so that no byte sent after Close is taken by it. Open sets the
+        ''' device's reads to end after a short silence, which lets the reader see this.
         ''' </summary>
         Public Sub Close()
             If Not IsOpen Then Return
